@@ -19,7 +19,7 @@ Public Class Test2
 
         For i As Integer = 0 To 9
             lValues(i) = i
-            lItems.Add(lValues)
+            lItems.Add(lValues(i))
         Next
         GridView1.DataSource = lItems
         GridView1.DataBind()

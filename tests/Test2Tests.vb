@@ -21,4 +21,19 @@ Public Class Test2Tests
         Assert.Matches("<span id=""lblLoaded"">" & DateTime, page)
         Assert.Contains("<span id=""lblRefreshed""></span>", page)
     End Sub
+
+    <Fact>
+    Sub RefreshRedrawsOnlyThePanelWithTimeAndGrid()
+        Dim fields As New Dictionary(Of String, String) From {
+            {"ScriptManager1", "UpdatePanel1|btnRefreshUpdatePanel"}, {"__ASYNCPOST", "true"}, {"btnRefreshUpdatePanel", "Refresh UpdatePanel"}}
+        For Each field As Match In Regex.Matches(GetPage(), "name=""(__\w+)"" id=""\w+"" value=""([^""]*)")
+            fields(field.Groups(1).Value) = field.Groups(2).Value
+        Next
+        Dim request As New HttpRequestMessage(HttpMethod.Post, "Test2.aspx") With {.Content = New FormUrlEncodedContent(fields)}
+        request.Headers.Add("X-MicrosoftAjax", "Delta=true")
+        Dim delta = Client.SendAsync(request).Result.Content.ReadAsStringAsync().Result
+        Assert.Matches("^\d+\|updatePanel\|UpdatePanel1\|\s*<span id=""lblRefreshed"">" & DateTime, delta)
+        Assert.Equal("0123456789", String.Concat(Regex.Matches(delta, "<td>(\d+)</td>").Select(Function(cell) cell.Groups(1).Value)))
+        Assert.DoesNotContain("lblLoaded", delta)
+    End Sub
 End Class
